@@ -56,9 +56,9 @@ Public Class MainForm1
             ' value as LO.
             ic.DicomSet.RemoveElement(&H10, &H20)
             ic.DicomSet.AddElement(New DicomElement(&H10, &H20, "LO", StrConv(Trim(pid変更.Text), VbStrConv.Narrow)))
-            ' The last segment after a backslash is the file name, so "D:\img\a.dcm" is written as
-            ' "C:\簡単DICOM_出力\id_a.dcm".
-            Dim file() As String = ListBox1.Items(i).ToString.Split("\"c)
+            ' The last segment after a backslash or a slash is the file name, so "D:\img\a.dcm" is
+            ' written as "C:\簡単DICOM_出力\id_a.dcm".
+            Dim file() As String = ListBox1.Items(i).ToString.Split("\"c, "/"c)
             Dim c As Integer = file.Length
             ' Files with the same name from different folders get the same output path, so a later
             ' item in list order lands on the same file as an earlier one.
