@@ -26,8 +26,9 @@ Namespace dcmNET
             Using out As New BinaryWriter(File.Create(path))
                 out.Write(preamble)
                 out.Write(Encoding.ASCII.GetBytes("DICM"))
+                Dim implicitVR As Boolean = DicomSet.Implicit
                 For Each element As DicomElement In DicomSet.Elements.Values
-                    element.WriteTo(out, element.Group <> 2 AndAlso DicomSet.Implicit)
+                    element.WriteTo(out, element.Group <> 2 AndAlso implicitVR)
                 Next
             End Using
         End Sub

@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports System.Text
-Imports dcmNET
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -42,11 +41,12 @@ Public Class MainForm1Tests
         Return closed
     End Function
 
-    Private Sub Drop(data As IDataObject, Optional over As Boolean = False)
+    ' Raises the list's drag event (DragEnter or DragDrop) as a drop from a file manager does.
+    Private Function Drag(eventName As String, data As IDataObject) As DragDropEffects
         Dim e As New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
-        GetType(Control).GetMethod(If(over, "OnDragEnter", "OnDragDrop"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.ListBox1, {e})
-        If over Then Assert.Equal(If(data.GetDataPresent(DataFormats.FileDrop), DragDropEffects.All, DragDropEffects.None), e.Effect)
-    End Sub
+        GetType(Control).GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.ListBox1, {e})
+        Return e.Effect
+    End Function
 
     <Fact>
     Public Sub StartShowsTheFormAndMakesTheOutputFolder()
@@ -58,9 +58,10 @@ Public Class MainForm1Tests
     <Fact>
     Public Sub DroppedFilesAreListed()
         Dim files As String() = {Path.Combine(data, "implicit.dcm"), Path.Combine(data, "explicit.dcm")}
-        Drop(New DataObject(DataFormats.Text, "text"), over:=True)
-        Drop(New DataObject(DataFormats.FileDrop, files), over:=True)
-        Drop(New DataObject(DataFormats.FileDrop, files))
+        Dim dropped As New DataObject(DataFormats.FileDrop, files)
+        Assert.Equal(DragDropEffects.None, Drag("DragEnter", New DataObject(DataFormats.Text, "text")))
+        Assert.Equal(DragDropEffects.All, Drag("DragEnter", dropped))
+        Drag("DragDrop", dropped)
         Assert.Equal(files.Reverse(), form.ListBox1.Items.Cast(Of String)())
     End Sub
 
