@@ -50,6 +50,8 @@ Public Class MainForm1
 
     Private Sub 変換()
         Dim i As Integer
+        ' Each output path written in this run, with the listed file written there.
+        Dim 出力済み As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         For i = 0 To ListBox1.Items.Count - 1
             Dim ic As New DicomFile(ListBox1.Items(i).ToString)
             ' The Patient ID (0010,0020) is removed first and then added again with the typed
@@ -60,9 +62,16 @@ Public Class MainForm1
             ' written as "C:\簡単DICOM_出力\id_a.dcm".
             Dim file() As String = ListBox1.Items(i).ToString.Split("\"c, "/"c)
             Dim c As Integer = file.Length
-            ' Files with the same name from different folders get the same output path, so a later
-            ' item in list order lands on the same file as an earlier one.
-            ic.Write(dicompath & "\id_" & file(c - 1))
+            ' A file of the same name from another folder is numbered, as "id2_a.dcm", "id3_a.dcm"
+            ' and so on, so that it does not overwrite the one written before it.
+            Dim 出力先 As String = dicompath & "\id_" & file(c - 1)
+            Dim n As Integer = 1
+            While 出力済み.ContainsKey(出力先) AndAlso 出力済み(出力先) <> ListBox1.Items(i).ToString
+                n += 1
+                出力先 = dicompath & "\id" & n & "_" & file(c - 1)
+            End While
+            出力済み(出力先) = ListBox1.Items(i).ToString
+            ic.Write(出力先)
         Next i
     End Sub
 

@@ -223,7 +223,7 @@ Not_Kana:
                             i = i + 2
                         ' Small vowel, e.g. "u$i" from ウィ gives "whi".
                         Case Else          '促音
-                            t = Mid$(n, i - 1, 1)
+                            t = Mid$(s, i - 1, 1)
                             If (t = "u") Then
                                 j = Len(n)
                                 n = Mid$(n, 1, j - 1)

@@ -97,6 +97,20 @@ Public Class MainForm1Tests
     End Sub
 
     <Fact>
+    Public Sub ChangeKeepsFilesOfOneNameFromTwoFolders()
+        For Each name As String In {"implicit.dcm", "explicit.dcm"}
+            Directory.CreateDirectory(Path.Combine(work, name))
+            File.Copy(Path.Combine(data, name), Path.Combine(work, name, "a.dcm"))
+            form.ListBox1.Items.Add(Path.Combine(work, name, "a.dcm"))
+        Next
+        form.pid変更.Text = "NEW123"
+        Assert.Equal(1, ClickClosingMessages(form.変換Bt))
+        ' The list is sorted: explicit.dcm's folder comes first.
+        Assert.Equal(New FileInfo(Path.Combine(data, "explicit.dcm")).Length, New FileInfo(form.dicompath & "\id_a.dcm").Length)
+        Assert.Equal(New FileInfo(Path.Combine(data, "implicit.dcm")).Length, New FileInfo(form.dicompath & "\id2_a.dcm").Length)
+    End Sub
+
+    <Fact>
     Public Sub ChangeWithoutIdOnlyWarns()
         form.ListBox1.Items.Add(Path.Combine(data, "implicit.dcm"))
         Assert.Equal(1, ClickClosingMessages(form.変換Bt))

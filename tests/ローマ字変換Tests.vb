@@ -3,6 +3,7 @@ Public Class ローマ字変換Tests
     ' Asc follows the ANSI code page, so these hold under LANG=ja_JP.UTF-8 (code page 932).
     <Theory>
     <InlineData("ｷｮｳﾄ", "kyouto")>
+    <InlineData("ｼｮｳｨﾝﾄﾞｳ", "showhindou")>
     <InlineData("ｼｬｼﾝ", "shashin")>
     <InlineData("ｶｯﾊﾟ", "kappa")>
     <InlineData("ﾏｯﾁ", "matchi")>
