@@ -112,7 +112,7 @@ Public Class ローマ字変換
 
         ' Lookups are by offset from ァ, so the kana rows must follow code page 932 order. The call
         ' above rebuilds the table on every character and also sets iMode back to 0.
-        i = (Asc(c) - Asc("ァ"))
+        i = (Asc(c) - Asc(Kana_1st))
         If (0 <= i) And (i <= 86) Then
             ' A code landing on an empty slot fails this comparison and yields "".
             If tK2R(i).sKana <> c Then GoTo Not_Kana
