@@ -77,7 +77,7 @@ Public Class MainForm1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Not (ListBox1.Items.Count = 0) Then
-            Dim jis As System.Text.Encoding = System.Text.Encoding.GetEncoding("utf-16")
+            Dim utf16 As System.Text.Encoding = System.Text.Encoding.GetEncoding("utf-16")
             Dim iso As Object = System.Text.Encoding.GetEncoding("iso-2022-jp")
             Dim 生年月日文字 As String = ""
             ' Only the first list item is read, and the list is Sorted, so this is the
@@ -87,8 +87,8 @@ Public Class MainForm1
                 Dim byte_name As Byte() = dicom.DicomSet.GetElement(&H10, &H10).GetValue()
                 ' The bytes are treated as ISO-2022-JP whatever the file declares, then decoded as
                 ' UTF-16.
-                Dim result1 As Byte() = System.Text.Encoding.Convert(iso, jis, byte_name)
-                Dim name_re As String = jis.GetString(result1)
+                Dim result1 As Byte() = System.Text.Encoding.Convert(iso, utf16, byte_name)
+                Dim name_re As String = utf16.GetString(result1)
                 pname.Text = Replace(name_re, ChrW(&H1B) & ")" & "I", "")
             End If
             If Not dicom.DicomSet.GetElement(&H10, &H20) Is Nothing Then
@@ -119,8 +119,8 @@ Public Class MainForm1
             End If
             If Not dicom.DicomSet.GetElement(&H8, &H1030) Is Nothing Then
                 Dim byte_re As Byte() = dicom.DicomSet.GetElement(&H8, &H1030).GetValue()
-                Dim result1 As Byte() = System.Text.Encoding.Convert(iso, jis, byte_re)
-                Dim moji_re As String = jis.GetString(result1)
+                Dim result1 As Byte() = System.Text.Encoding.Convert(iso, utf16, byte_re)
+                Dim moji_re As String = utf16.GetString(result1)
                 検査記述.Text = moji_re
             End If
             If Not dicom.DicomSet.GetElement(&H8, &H60) Is Nothing Then
